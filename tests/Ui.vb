@@ -69,18 +69,66 @@ Module Ui
             End Sub)
     End Sub
 
-    ''' <summary>Runs a command of this machine and returns what it printed, input given to it.</summary>
+    ''' <summary>Runs a command of this machine and returns what it printed; given input, only writes it.</summary>
     Function Command(ByVal name As String, ByVal arguments As String, Optional ByVal input As String = Nothing) As String
-        Dim start As New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = input IsNot Nothing}
+        Dim start As New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = input Is Nothing, .RedirectStandardInput = input IsNot Nothing}
         Using running As Process = Process.Start(start)
-            If input IsNot Nothing Then
-                Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(input)
-                running.StandardInput.BaseStream.Write(bytes, 0, bytes.Length)
-                running.StandardInput.Close()
-            End If
-            Return running.StandardOutput.ReadToEnd()
+            If input Is Nothing Then Return running.StandardOutput.ReadToEnd()
+            Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(input)
+            running.StandardInput.BaseStream.Write(bytes, 0, bytes.Length)
+            running.StandardInput.Close()
+            running.WaitForExit()
+            Return ""
         End Using
     End Function
+
+    ''' <summary>Copies text as a user does, through the X clipboard.</summary>
+    Sub Copy(ByVal text As String)
+        Command("xclip", "-selection clipboard", text)
+    End Sub
+
+    ''' <summary>A left click on the tray icon, handed to the icon as its tray window hands it on.</summary>
+    Sub ClickIcon(ByVal form As חפש_באוצר)
+        GetType(NotifyIcon).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(form.NotifyIcon1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+    End Sub
+
+    ''' <summary>
+    ''' Puts the host stand-ins' programs where the form looks for them, closes every host window
+    ''' and record, then opens the windows of these roles (otzar, responsa, explorer).
+    ''' </summary>
+    Sub Hosts(ByVal ParamArray roles() As String)
+        Dim hostsExe As String = """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hosts", "Hosts.exe") & """"
+        If Not File.Exists("C:\OTZAR\OTZAR.exe") Then Process.Start("mono", hostsExe).WaitForExit()
+        Command("pkill", "-f ""exe record""")
+        Pump(500)
+        For Each record As String In Directory.GetFiles(".", "*.txt")
+            File.Delete(record)
+        Next
+        For Each role As String In roles
+            Process.Start("mono", hostsExe & " " & role).WaitForExit()
+        Next
+        Pump(1500)
+    End Sub
+
+    ''' <summary>What was typed into the host window of that role, once it has stopped coming.</summary>
+    Function Typed(ByVal role As String) As String
+        Dim record As String = role & ".txt", seen As String = Nothing
+        For waited As Integer = 0 To 20
+            Pump(300)
+            Dim now As String = If(File.Exists(record), File.ReadAllText(record), Nothing)
+            If now IsNot Nothing AndAlso now = seen Then Exit For
+            seen = now
+        Next
+        Return seen
+    End Function
+
+    ''' <summary>Opens and closes the list, as a user does who picks its selected item.</summary>
+    Sub Choose(ByVal list As ToolStripComboBox)
+        list.ComboBox.DroppedDown = True
+        Pump(200)
+        list.ComboBox.DroppedDown = False
+    End Sub
 
     Sub Pump(ByVal milliseconds As Integer)
         Dim until As Date = Now.AddMilliseconds(milliseconds)

@@ -3,12 +3,12 @@
 ' Hebrew keys here) that runs this program, which shows what is typed into it and appends it to
 ' <role>.txt in the working folder, with keys written as SendKeys names ({F3}, {ENTER}, ...).
 '
-' Hosts.exe                 in the program's working folder: puts the Explorer stand-in where
-'                           Process1 starts C:\Windows\explorer.exe and OTZAR.exe where Shell finds
-'                           C:\OTZAR\OTZAR.exe, then opens the Otzar and ResponsaProject windows.
+' Hosts.exe                 in the program's working folder: puts a script that opens the Explorer
+'                           window where Process1 starts C:\Windows\explorer.exe, and one that opens
+'                           the Otzar window where Shell finds C:\OTZAR\OTZAR.exe, then opens the
+'                           Otzar and ResponsaProject windows.
 ' Hosts.exe ROLE            opens the window of one role: otzar, responsa, advanced or explorer.
 ' Hosts.exe record ROLE     what runs in that window.
-' A copy named explorer.exe or OTZAR.exe opens the Explorer or the Otzar window.
 Module Hosts
     Private ReadOnly exe As String = Reflection.Assembly.GetExecutingAssembly().Location
     Private ReadOnly captions As New Dictionary(Of String, String) From {
@@ -23,19 +23,21 @@ Module Hosts
             Record(args(1))
         ElseIf args.Length = 1 Then
             Window(args(0))
-        ElseIf Path.GetFileName(exe) = "explorer.exe" Then
-            Window("explorer")
-        ElseIf Path.GetFileName(exe) = "OTZAR.exe" Then
-            Window("otzar")
         Else
             Directory.CreateDirectory("/Windows")
-            File.Copy(exe, "/Windows/explorer.exe", True)
-            File.Copy(exe, "C:\OTZAR\OTZAR.exe", True)
             Directory.CreateDirectory("C:/OTZAR")
-            File.Copy(exe, "C:/OTZAR/OTZAR.exe", True)
+            Opener("/Windows/explorer.exe", "explorer")
+            Opener("C:\OTZAR\OTZAR.exe", "otzar")
+            Opener("C:/OTZAR/OTZAR.exe", "otzar")
             Window("otzar")
             Window("responsa")
         End If
+    End Sub
+
+    ''' <summary>Writes an executable script at path that opens the window of the role.</summary>
+    Sub Opener(ByVal path As String, ByVal role As String)
+        File.WriteAllText(path, "#!/bin/sh" & vbLf & "exec mono '" & exe & "' " & role & vbLf)
+        Process.Start("chmod", "+x '" & path & "'").WaitForExit()
     End Sub
 
     ''' <summary>Opens an xterm captioned for the role (ResponsaProject's with its class too).</summary>
