@@ -7,6 +7,7 @@
 Module Ui
     Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
     Private ReadOnly uiThread As Thread = StartThread()
+    Private hostsInstalled As Boolean
     Public ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "otzar-tests")).FullName
 
     Private Function StartThread() As Thread
@@ -99,7 +100,8 @@ Module Ui
     ''' </summary>
     Sub Hosts(ByVal ParamArray roles() As String)
         Dim hostsExe As String = """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hosts", "Hosts.exe") & """"
-        If Not File.Exists("C:\OTZAR\OTZAR.exe") Then Process.Start("mono", hostsExe).WaitForExit()
+        If Not hostsInstalled Then Process.Start("mono", hostsExe).WaitForExit()
+        hostsInstalled = True
         Command("pkill", "-f ""exe record""")
         Pump(500)
         For Each record As String In Directory.GetFiles(".", "*.txt")
