@@ -7,7 +7,7 @@ Public Class DialogTests
                      Dialog(Sub() form.גימטריה.PerformClick(),
                             Function(dialog)
                                 Dim gematria As Form1 = dialog
-                                For Each text As String In {"שָׁלוֹם, עוֹלָם.", ""}
+                                For Each text As String In {"שָׁלוֹ֠ם, עוֹלָם.", ""}
                                     gematria.טקסט.Text = text
                                     shown.AddRange({gematria.תוצאה_פשוטה.Text, gematria.תוצאה_במילוי.Text, gematria.תוצאה_אתבש.Text})
                                 Next
