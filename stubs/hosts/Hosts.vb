@@ -40,9 +40,13 @@ Module Hosts
         Process.Start("chmod", "+x '" & path & "'").WaitForExit()
     End Sub
 
-    ''' <summary>Opens an xterm captioned for the role (ResponsaProject's with its class too).</summary>
+    ''' <summary>
+    ''' Opens an xterm captioned for the role. ResponsaProject's has its class too and comes with
+    ''' its advanced-search dialog, minimised, which the search finds after F4 and shows.
+    ''' </summary>
     Sub Window(ByVal role As String)
-        Dim arguments As String = If(role = "responsa", "-class ResponsaProject ", "") &
+        If role = "responsa" Then Window("advanced")
+        Dim arguments As String = If(role = "responsa", "-class ResponsaProject ", "") & If(role = "advanced", "-iconic ", "") &
             "-u8 -fa Monospace -fs 14 -geometry 60x10 -T '" & captions(role) & "' -e mono '" & exe & "' record " & role
         Dim start As New ProcessStartInfo("xterm", arguments) With {.UseShellExecute = False}
         start.EnvironmentVariables("LANG") = "C.UTF-8"
@@ -50,16 +54,13 @@ Module Hosts
     End Sub
 
     ''' <summary>
-    ''' Reads the terminal's keys as they come, shows them and appends them to ROLE.txt. In
-    ''' ResponsaProject F4 opens the advanced-search dialog, which closes once a search is entered
-    ''' in it, at its second ENTER.
+    ''' Reads the terminal's keys as they come, shows them and appends them to ROLE.txt.
     ''' </summary>
     Sub Record(ByVal role As String)
         Process.Start(New ProcessStartInfo("stty", "raw -echo") With {.UseShellExecute = False}).WaitForExit()
         Dim input As Stream = Console.OpenStandardInput(), output As Stream = Console.OpenStandardOutput()
         Dim decoder As Text.Decoder = Text.Encoding.UTF8.GetDecoder()
         Dim bytes(1023) As Byte, chars(1023) As Char
-        Dim enters As Integer = 0
         Do
             Dim count As Integer = input.Read(bytes, 0, bytes.Length)
             If count <= 0 Then Exit Do
@@ -79,14 +80,11 @@ Module Hosts
                 typed = Mid(typed, length + 1)
                 If keyNames.ContainsKey(key) Then key = keyNames(key)
                 shown &= key
-                If key = "{F4}" AndAlso role = "responsa" Then Window("advanced")
-                If key = "{ENTER}" Then enters += 1
             End While
             File.AppendAllText(role & ".txt", shown)
             Dim screen As Byte() = Text.Encoding.UTF8.GetBytes(Replace(shown, "{ENTER}", "{ENTER}" & vbCrLf))
             output.Write(screen, 0, screen.Length)
             output.Flush()
-            If role = "advanced" AndAlso enters >= 2 Then Exit Do
         Loop
     End Sub
 End Module
