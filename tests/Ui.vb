@@ -46,8 +46,9 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Starts the tray form as the program does (Application.Run shows and activates it), from settings reset to their defaults and then
-    ''' changed by settings, and hands it to body; the form goes when body is done.
+    ''' Starts the tray form as the program does (Application.Run shows and activates it), from
+    ''' settings reset to their defaults and then changed by settings, and hands it to body; the
+    ''' form goes when body is done.
     ''' </summary>
     Sub WithForm(ByVal body As Action(Of חפש_באוצר), Optional ByVal settings As Action = Nothing)
         Run(Sub()
