@@ -157,10 +157,11 @@ int ShowWindow(int hwnd, int command)
     int (*previous)(Display *, XErrorEvent *) = begin();
     XWindowAttributes attributes;
     Window w = (Window)(unsigned int)hwnd;
-    int visible = 0;
+    int known, visible = 0;
 
     if (dpy && w) {
-        visible = XGetWindowAttributes(dpy, w, &attributes) && attributes.map_state == IsViewable;
+        known = XGetWindowAttributes(dpy, w, &attributes);
+        visible = known && attributes.map_state == IsViewable;
         switch (command) {
         case 0:
             XWithdrawWindow(dpy, w, DefaultScreen(dpy));
@@ -171,7 +172,7 @@ int ShowWindow(int hwnd, int command)
             break;
         case 6:
         case 7:
-            if (attributes.map_state == IsUnmapped)
+            if (known && attributes.map_state == IsUnmapped)
                 start_iconic(w);
             else
                 XIconifyWindow(dpy, w, DefaultScreen(dpy));
