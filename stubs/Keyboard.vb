@@ -62,6 +62,7 @@ Public Class XdotoolKeyboard
             Xdotool(named.ToArray())
             named.Clear()
         End If
-        If text <> "" Then Xdotool("type", "--", text)
+        ' At xdotool's default 12 ms between keys, xterm here drops some Hebrew letters.
+        If text <> "" Then Xdotool("type", "--delay", "40", "--", text)
     End Sub
 End Class
