@@ -162,7 +162,8 @@ Public Class חפש_באוצר
                         ' F3 opens the search field. HOME, Shift+END and BACKSPACE clear its old
                         ' text before the new text and ENTER. The True argument waits until the
                         ' keys are processed.
-                        My.Computer.Keyboard.SendKeys("{F3}{DELETE}{HOME}+{END}{BACKSPACE}" & S & "{ENTER}", True)
+                        ' Braces make SendKeys type + ^ % ~ ( ) { } [ ] of the text as written.
+                        My.Computer.Keyboard.SendKeys("{F3}{DELETE}{HOME}+{END}{BACKSPACE}" & RegularExpressions.Regex.Replace(S, "[+^%~(){}[\]]", "{$0}") & "{ENTER}", True)
                     Catch ex As Exception
                         MsgBox("אם החיפוש לא מתבצע הפעל את אוצר החכמה מחדש ונסה שוב")
                     End Try
@@ -243,7 +244,7 @@ Public Class חפש_באוצר
 
             My.Computer.Keyboard.SendKeys("{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{ENTER}", True)
 
-            My.Computer.Keyboard.SendKeys(S2, True)
+            My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(S2, "[+^%~(){}[\]]", "{$0}"), True)
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
 
             ' Hides the dialog after the search is sent.
@@ -317,7 +318,7 @@ Public Class חפש_באוצר
             AppActivate("חיפוש מתקדם")
             My.Computer.Keyboard.SendKeys("{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}", True)
             My.Computer.Keyboard.SendKeys("{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{ENTER}", True)
-            My.Computer.Keyboard.SendKeys(S2, True)
+            My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(S2, "[+^%~(){}[\]]", "{$0}"), True)
             השהה()
             exitFlag = False
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
@@ -413,7 +414,7 @@ Public Class חפש_באוצר
             exitFlag = False
 
             ' F2 opens the catalogue search, not the F3 text search.
-            My.Computer.Keyboard.SendKeys("{F2}{DELETE}{HOME}+{END}{BACKSPACE}" & S & "{ENTER}", True)
+            My.Computer.Keyboard.SendKeys("{F2}{DELETE}{HOME}+{END}{BACKSPACE}" & RegularExpressions.Regex.Replace(S, "[+^%~(){}[\]]", "{$0}") & "{ENTER}", True)
 
         Else
             MsgBox("בס''ד" & Chr(13) & "יש להפעיל תחילה את תוכנת אוצר החכמה ואח''כ ללחוץ על ""חפש בקטלוג""", vbInformation + vbSystemModal + vbMsgBoxRight, "החיפוש לא יכול להיתבצע משום ש...  ")
@@ -457,7 +458,7 @@ Public Class חפש_באוצר
             ' has focus after it.
             My.Computer.Keyboard.SendKeys("{F5}", True)
 
-            My.Computer.Keyboard.SendKeys(S, True)
+            My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(S, "[+^%~(){}[\]]", "{$0}"), True)
             השהה()
             exitFlag = False
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
@@ -501,7 +502,7 @@ Public Class חפש_באוצר
         השהה()
         exitFlag = False
         My.Computer.Keyboard.SendKeys("{F3}", True)
-        My.Computer.Keyboard.SendKeys(txt, True)
+        My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(txt, "[+^%~(){}[\]]", "{$0}"), True)
     End Sub
 
 

@@ -6,9 +6,9 @@ Public Class ExplorerHistoryTests
     Sub SearchInExplorerTypesTheFileNameCleanedFromACopiedAddress()
         WithForm(Sub(form)
                      Hosts()
-                     Copy("file:///D:/a%20b-c.pdf")
+                     Copy("file:///D:/a%20b-c%2B(1).pdf")
                      form.חפש_מספר_ספר.PerformClick()
-                     Assert.Equal("{F3}abc pdf", Typed("explorer"))
+                     Assert.Equal("{F3}abc%2B(1) pdf", Typed("explorer"))
                  End Sub)
     End Sub
 

@@ -1,7 +1,8 @@
 Public Class SearchTests
-    Const copied As String = "תורה, ומצוות." & vbCrLf & "שו""ת"
-    Const cleaned As String = "תורה ומצוות שו""ת"
-    Const marked As String = ": #!תורה# #!ומצוות# #!שו""ת#"
+    ' SendKeys's own signs in the text are typed as written.
+    Const copied As String = "תורה, (ומצוות) 2+2%." & vbCrLf & "שו""ת"
+    Const cleaned As String = "תורה (ומצוות) 2+2% שו""ת"
+    Const marked As String = ": #!תורה# #!(ומצוות)# #!2+2%# #!שו""ת#"
     Const advancedSearch As String = "{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{ENTER}"
 
     <Fact>
