@@ -7,15 +7,16 @@ Public Class DialogTests
                      Dialog(Sub() form.גימטריה.PerformClick(),
                             Function(dialog)
                                 Dim gematria As Form1 = dialog
-                                For Each text As String In {"שָׁלוֹ֠ם, עוֹלָם.", ""}
+                                For Each text As String In {"שָׁלוֹ֠ם, עוֹלָם.", "טוב", ""}
                                     gematria.טקסט.Text = text
                                     shown.AddRange({gematria.תוצאה_פשוטה.Text, gematria.תוצאה_במילוי.Text, gematria.תוצאה_אתבש.Text})
                                 Next
                                 gematria.Close()
                                 Return Nothing
                             End Function)
-                     ' שלום: 300+30+6+40, עולם: 70+6+30+40; filled שלום: 360+74+12+80, עולם: 130+12+74+80.
-                     Assert.Equal({"522", "822", "בכפי זפכי", "0", "0", ""}, shown)
+                     ' שלום: 300+30+6+40, עולם: 70+6+30+40; filled שלום: 360+74+12+80, עולם: 130+12+74+80,
+                     ' טוב: 419+12+412.
+                     Assert.Equal({"522", "822", "בכפי זפכי", "17", "843", "נפש", "0", "0", ""}, shown)
                  End Sub)
     End Sub
 
