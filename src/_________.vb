@@ -13,8 +13,8 @@ Imports System.Threading
 Public Class חפש_באוצר
 
     ''' <summary>
-    ''' One shared timer drives every pause in the form. It only flips exitFlag, and each caller
-    ''' resets the flag after the pause.
+    ''' One shared timer drives every pause in the form. Its tick flips exitFlag and stops it, and
+    ''' each caller resets the flag after the pause.
     ''' </summary>
     Private Shared WithEvents myTimer As New System.Windows.Forms.Timer()
     Private Shared alarmCounter As Integer = 1
@@ -54,6 +54,7 @@ Public Class חפש_באוצר
         ' Toggles rather than sets, so the flag must be False when a wait starts for that wait to
         ' last until a tick.
         exitFlag = Not exitFlag
+        myTimer.Stop()
     End Sub
 
 
