@@ -538,7 +538,7 @@ Public Class חפש_באוצר
             ' Set the shortcut target - WScript.Shell ExpandEnvironmentStrings
             MyShortcut.TargetPath = WshShell.ExpandEnvironmentStrings(Application.StartupPath & "\חיפוש מהיר באוצר החכמה.exe")
             ' Set the shortcut working directory - WScript.Shell ExpandEnvironmentStrings  
-            MyShortcut.WorkingDirectory = WshShell.ExpandEnvironmentStrings("חיפוש מהיר באוצר החכמה.exe")
+            MyShortcut.WorkingDirectory = WshShell.ExpandEnvironmentStrings(Application.StartupPath)
             MyShortcut.WindowStyle = 4 '[[WindowStyle]] ( 1 - Default, 3 - Maximazed, 7 - Minimized )
             MyShortcut.Hotkey = "F10"
             MyShortcut.IconLocation = Application.StartupPath & "\SEARCH_O.ico"
@@ -567,7 +567,7 @@ Public Class חפש_באוצר
         ' Set the shortcut target - WScript.Shell ExpandEnvironmentStrings
         קיצור_דרך_שלי.TargetPath = WshShell.ExpandEnvironmentStrings(Application.StartupPath & "\עוזר חיפוש מהיר.exe")
         ' Set the shortcut working directory - WScript.Shell ExpandEnvironmentStrings  
-        קיצור_דרך_שלי.WorkingDirectory = WshShell.ExpandEnvironmentStrings("עוזר חיפוש מהיר.exe")
+        קיצור_דרך_שלי.WorkingDirectory = WshShell.ExpandEnvironmentStrings(Application.StartupPath)
         קיצור_דרך_שלי.WindowStyle = 4 '[[WindowStyle]] ( 1 - Default, 3 - Maximazed, 7 - Minimized )
         קיצור_דרך_שלי.Hotkey = S
         קיצור_דרך_שלי.Save()
