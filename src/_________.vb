@@ -57,6 +57,11 @@ Public Class חפש_באוצר
         myTimer.Stop()
     End Sub
 
+    ''' <summary>The text with + ^ % ~ ( ) { } [ ] in braces, so SendKeys types them as written.</summary>
+    Private Shared Function כלשונו(ByVal טקסט As String) As String
+        Return RegularExpressions.Regex.Replace(טקסט, "[+^%~(){}[\]]", "{$0}")
+    End Function
+
 
     Private Sub הוראותשימושToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles הוראותשימוש.Click
         MsgBox("בס''ד" & Chr(13) & "בחר והעתק טסקט בכל מקום, ואח''כ לחץ על האייקון של שרות החיפוש", vbInformation + vbSystemModal + vbMsgBoxRight, " הוראות שימוש  ")
@@ -163,8 +168,7 @@ Public Class חפש_באוצר
                         ' F3 opens the search field. HOME, Shift+END and BACKSPACE clear its old
                         ' text before the new text and ENTER. The True argument waits until the
                         ' keys are processed.
-                        ' Braces make SendKeys type + ^ % ~ ( ) { } [ ] of the text as written.
-                        My.Computer.Keyboard.SendKeys("{F3}{DELETE}{HOME}+{END}{BACKSPACE}" & RegularExpressions.Regex.Replace(S, "[+^%~(){}[\]]", "{$0}") & "{ENTER}", True)
+                        My.Computer.Keyboard.SendKeys("{F3}{DELETE}{HOME}+{END}{BACKSPACE}" & כלשונו(S) & "{ENTER}", True)
                     Catch ex As Exception
                         MsgBox("אם החיפוש לא מתבצע הפעל את אוצר החכמה מחדש ונסה שוב")
                     End Try
@@ -245,7 +249,7 @@ Public Class חפש_באוצר
 
             My.Computer.Keyboard.SendKeys("{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{ENTER}", True)
 
-            My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(S2, "[+^%~(){}[\]]", "{$0}"), True)
+            My.Computer.Keyboard.SendKeys(כלשונו(S2), True)
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
 
             ' Hides the dialog after the search is sent.
@@ -319,7 +323,7 @@ Public Class חפש_באוצר
             AppActivate("חיפוש מתקדם")
             My.Computer.Keyboard.SendKeys("{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}", True)
             My.Computer.Keyboard.SendKeys("{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{TAB}{ENTER}", True)
-            My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(S2, "[+^%~(){}[\]]", "{$0}"), True)
+            My.Computer.Keyboard.SendKeys(כלשונו(S2), True)
             השהה()
             exitFlag = False
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
@@ -415,7 +419,7 @@ Public Class חפש_באוצר
             exitFlag = False
 
             ' F2 opens the catalogue search, not the F3 text search.
-            My.Computer.Keyboard.SendKeys("{F2}{DELETE}{HOME}+{END}{BACKSPACE}" & RegularExpressions.Regex.Replace(S, "[+^%~(){}[\]]", "{$0}") & "{ENTER}", True)
+            My.Computer.Keyboard.SendKeys("{F2}{DELETE}{HOME}+{END}{BACKSPACE}" & כלשונו(S) & "{ENTER}", True)
 
         Else
             MsgBox("בס''ד" & Chr(13) & "יש להפעיל תחילה את תוכנת אוצר החכמה ואח''כ ללחוץ על ""חפש בקטלוג""", vbInformation + vbSystemModal + vbMsgBoxRight, "החיפוש לא יכול להיתבצע משום ש...  ")
@@ -459,7 +463,7 @@ Public Class חפש_באוצר
             ' has focus after it.
             My.Computer.Keyboard.SendKeys("{F5}", True)
 
-            My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(S, "[+^%~(){}[\]]", "{$0}"), True)
+            My.Computer.Keyboard.SendKeys(כלשונו(S), True)
             השהה()
             exitFlag = False
             My.Computer.Keyboard.SendKeys("{ENTER}", True)
@@ -503,7 +507,7 @@ Public Class חפש_באוצר
         השהה()
         exitFlag = False
         My.Computer.Keyboard.SendKeys("{F3}", True)
-        My.Computer.Keyboard.SendKeys(RegularExpressions.Regex.Replace(txt, "[+^%~(){}[\]]", "{$0}"), True)
+        My.Computer.Keyboard.SendKeys(כלשונו(txt), True)
     End Sub
 
 
