@@ -261,7 +261,7 @@ Public Class חפש_באוצר
         End If
     End Sub
 
-    Private Sub נקההסטוריה_Click(sender As Object, e As EventArgs) Handles גימטריה.Click
+    Private Sub גימטריה_Click(sender As Object, e As EventArgs) Handles גימטריה.Click
 
         Form1.ShowDialog()
 
@@ -531,14 +531,14 @@ Public Class חפש_באוצר
         ' -------------------
         'Just define a workingdirectory, a target, and a arguments only if you need to.
 
-        Dim MyDesktop = WshShell.SpecialFolders("Startup")
+        Dim MyStartup = WshShell.SpecialFolders("Startup")
         Dim MyShortcut
 
         ' CheckOnClick changes Checked before Click runs, so Checked already holds the new choice.
         ' The shortcut in Startup also gets F10 as its own hotkey.
         If הפעלה_אוטומטית.Checked Then
             ' Creating a new shortcut 
-            MyShortcut = WshShell.CreateShortcut(MyDesktop & "\חיפוש מהיר באוצר החכמה.lnk")
+            MyShortcut = WshShell.CreateShortcut(MyStartup & "\חיפוש מהיר באוצר החכמה.lnk")
             ' Set the shortcut target - WScript.Shell ExpandEnvironmentStrings
             MyShortcut.TargetPath = WshShell.ExpandEnvironmentStrings(Application.StartupPath & "\חיפוש מהיר באוצר החכמה.exe")
             ' Set the shortcut working directory - WScript.Shell ExpandEnvironmentStrings  
@@ -548,7 +548,7 @@ Public Class חפש_באוצר
             MyShortcut.IconLocation = Application.StartupPath & "\SEARCH_O.ico"
             MyShortcut.Save()
         Else
-            If File.Exists(MyDesktop & "\חיפוש מהיר באוצר החכמה.lnk") Then File.Delete(MyDesktop & "\חיפוש מהיר באוצר החכמה.lnk")
+            If File.Exists(MyStartup & "\חיפוש מהיר באוצר החכמה.lnk") Then File.Delete(MyStartup & "\חיפוש מהיר באוצר החכמה.lnk")
         End If
 
     End Sub
