@@ -17,7 +17,6 @@ Public Class חפש_באוצר
     ''' each caller resets the flag after the pause.
     ''' </summary>
     Private Shared WithEvents myTimer As New System.Windows.Forms.Timer()
-    Private Shared alarmCounter As Integer = 1
     Private Shared exitFlag As Boolean = False
     Private תיקית_הקיצור_דרך As Object
     Private קיצור_דרך_שלי As Object
@@ -88,9 +87,9 @@ Public Class חפש_באוצר
         הפעלה_אוטומטית.Checked = My.Settings.הפעל_לבד
         רשימת_מקשים_חמים.Text = My.Settings.זכור_מקש_חם
         אוצרהחכמה_מחדל.Checked = My.Settings.מחדלאוצר
-        פרוייקטהשות_מחדל.Checked = (My.Settings.מחדלשות)
+        פרוייקטהשות_מחדל.Checked = My.Settings.מחדלשות
 
-        ' These 3 lines removes the application from the taskbar
+        ' This line removes the application from the taskbar
         ShowInTaskbar = False
 
         Dim h As Integer
@@ -191,7 +190,7 @@ Public Class חפש_באוצר
 
     Private Sub חפשבפרוייקט_Click() Handles חפשבפרוייקט.Click
         Dim h As Integer
-        Dim S, S2, S3 As String
+        Dim S2, S3 As String
         If ToolStripComboBox1.Text = "" Then ToolStripComboBox1.Text = "30"
         S3 = ToolStripComboBox1.Text
         S2 = Mid(My.Computer.Clipboard.GetText, 1, 50)
@@ -277,7 +276,7 @@ Public Class חפש_באוצר
     ''' </summary>
     Private Sub ToolStripComboBox1_DropDownClosed(sender As Object, e As EventArgs) Handles ToolStripComboBox1.DropDownClosed
 
-        Dim S, S2, S3 As String
+        Dim S2, S3 As String
         Dim h As Integer
         S3 = ToolStripComboBox1.Text
         S2 = Mid(My.Computer.Clipboard.GetText, 1, 50)
@@ -525,7 +524,6 @@ Public Class חפש_באוצר
     Private Sub הפעלה_אוטומטית_Click(sender As Object, e As EventArgs) Handles הפעלה_אוטומטית.Click
 
         Dim WshShell = CreateObject("WScript.Shell")
-        WshShell = CreateObject("WScript.Shell")
 
         ' Creating shortcuts:
         ' -------------------
@@ -558,7 +556,6 @@ Public Class חפש_באוצר
         ' The shortcut's Hotkey takes the combo text as given, for example "CTRL+F5".
         Dim S As String = רשימת_מקשים_חמים.Text
         Dim WshShell = CreateObject("WScript.Shell")
-        WshShell = CreateObject("WScript.Shell")
 
         ' Creating shortcuts:
         ' -------------------
